@@ -1,0 +1,6 @@
+''' <summary>
+''' Its four picture boxes and their images are set up in InitializeComponent.
+''' </summary>
+Public Class Form2
+
+End Class
