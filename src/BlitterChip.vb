@@ -10,12 +10,12 @@ Imports System.Runtime.InteropServices
 Public NotInheritable Class BlitterChip
 
     ' WINAPI function
-    Private Declare Auto Function BitBlt Lib "gdi32" (ByVal hDestDC As Int32, _
+    Private Declare Auto Function BitBlt Lib "gdi32" (ByVal hDestDC As IntPtr, _
    ByVal x As Int32, _
    ByVal y As Int32, _
    ByVal nWidth As Int32, _
    ByVal nHeight As Int32, _
-   ByVal hSrcDC As Int32, _
+   ByVal hSrcDC As IntPtr, _
    ByVal xSrc As Int32, _
    ByVal ySrc As Int32, _
    ByVal dwRop As Int32) As Int32
@@ -38,7 +38,7 @@ Public NotInheritable Class BlitterChip
                 ByVal ySrc As Integer, ByVal mode As Integer)
         ' The mode is the raster operation, for example vbSrcAnd to AND with a mask or vbSrcPaint
         ' to OR a sprite on.
-        BitBlt(destHDC.ToInt32(), destX, destY, width, height, srcHDC.ToInt32(), xSrc, ySrc, mode)
+        BitBlt(destHDC, destX, destY, width, height, srcHDC, xSrc, ySrc, mode)
 
     End Sub
 
@@ -53,8 +53,8 @@ Public NotInheritable Class BlitterChip
                 ByVal mode As Integer)
         ' BitBlt copies without scaling, so the destination area takes srcRect's width and height,
         ' and srcRect's Left and Top set the source offset.
-        BitBlt(destHDC.ToInt32, destPoint.X, destPoint.Y, srcRect.Width, srcRect.Height, _
-        srcHDC.ToInt32, srcRect.Left, srcRect.Top, mode)
+        BitBlt(destHDC, destPoint.X, destPoint.Y, srcRect.Width, srcRect.Height, _
+        srcHDC, srcRect.Left, srcRect.Top, mode)
 
     End Sub
 

@@ -31,6 +31,11 @@ Public Class Form1
 
         Form2.Show()
 
+        beepic(1) = Form2.Image1
+        beepic(2) = Form2.Image2
+        maskpic(1) = Form2.Imagemask1
+        maskpic(2) = Form2.Imagemask2
+
         beepic(1).Image = Form2.Image1.Image
         beepic(2).Image = Form2.Image2.Image
 
@@ -76,8 +81,8 @@ Public Class Form1
 
         ' The mask pass must come first. AND clears the sprite's area, then the OR paint pass
         ' fills it without mixing with the background.
-        BlitterChip.Blit(Me, New Point(playerleft, playertop), maskpic(i), New Rectangle(playerleft, playertop, playerwidth, playerheight), vbSrcAnd)
-        BlitterChip.Blit(Me, New Point(playerleft, playertop), beepic(i), New Rectangle(playerleft, playertop, playerwidth, playerheight), vbSrcPaint)
+        BlitterChip.Blit(Me, New Point(playerleft, playertop), maskpic(i), New Rectangle(0, 0, playerwidth, playerheight), vbSrcAnd)
+        BlitterChip.Blit(Me, New Point(playerleft, playertop), beepic(i), New Rectangle(0, 0, playerwidth, playerheight), vbSrcPaint)
 
 
     End Sub
