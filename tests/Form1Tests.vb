@@ -51,6 +51,9 @@ Public Class Form1Tests
         For Each picture In {sheet.Image1, sheet.Image2, sheet.Imagemask1, sheet.Imagemask2}
             Assert.Equal(New Size(29, 38), picture.Image.Size)
         Next
+        sheet.Close()
+        Pump(2)
+        Assert.False(sheet.IsDisposed)
     End Sub
 
     <Fact>
