@@ -4,9 +4,9 @@ Module Module1
     ''' Upper bound 300, so indices 0 through 300 are valid.
     ''' </summary>
     Public KeyArray(300) As Boolean
-    Public vbSrcAnd As VariantType = &H8800C6
-    Public vbSrcCopy As VariantType = &HCC0020
-    Public vbSrcPaint As VariantType = &HEE0086
+    Public vbSrcAnd As Integer = &H8800C6
+    Public vbSrcCopy As Integer = &HCC0020
+    Public vbSrcPaint As Integer = &HEE0086
     ''' <summary>
     ''' Both arrays take indices 0 through 2, three slots.
     ''' </summary>
