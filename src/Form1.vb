@@ -69,12 +69,11 @@ Public Class Form1
             i = 1
         End If
 
-        ' Virtual key codes 39, 37, 38 and 40 are Right, Left, Up and Down. Each key that reads as
-        ' down moves the sprite 10 pixels per tick.
-        If GetAsyncKeyState(39) <> 0 Then playerleft = playerleft + 10
-        If GetAsyncKeyState(37) <> 0 Then playerleft = playerleft - 10
-        If GetAsyncKeyState(38) <> 0 Then playertop = playertop - 10
-        If GetAsyncKeyState(40) <> 0 Then playertop = playertop + 10
+        ' Each arrow key that reads as down moves the sprite 10 pixels per tick.
+        If GetAsyncKeyState(Keys.Right) <> 0 Then playerleft = playerleft + 10
+        If GetAsyncKeyState(Keys.Left) <> 0 Then playerleft = playerleft - 10
+        If GetAsyncKeyState(Keys.Up) <> 0 Then playertop = playertop - 10
+        If GetAsyncKeyState(Keys.Down) <> 0 Then playertop = playertop + 10
         ' Refresh repaints the form at once and erases the last frame, so the blits must follow it
         ' or they would be wiped.
         Me.Refresh()
